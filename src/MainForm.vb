@@ -12,11 +12,11 @@ Public Class MainForm
     Public Sub UpdateCheck()
         Try
             Dim request As HttpWebRequest
-            request = CType(WebRequest.Create("https://raw.githubusercontent.com/galvonor/firstnote/main/vrs.txt"), HttpWebRequest)
+            request = CType(WebRequest.Create(My.Settings.UpdateUrl), HttpWebRequest)
             Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
             Dim sr As New StreamReader(response.GetResponseStream())
-            ' The whole response body is taken as the version text, without trimming.
-            Dim line As String = sr.ReadToEnd()
+            ' The whole response body is the version text, trimmed of its line break.
+            Dim line As String = sr.ReadToEnd().Trim()
             Dim currentVrs As String = Application.ProductVersion
             VersionValue.Text = "Current Version: " + currentVrs.ToString()
             NewestVer.Text = "Update Available: " + line.ToString()
@@ -100,6 +100,7 @@ Public Class MainForm
             If HasAlreadyLaunchedApp = True Then
                 Exit Sub
             ElseIf HasAlreadyLaunchedApp = False Then
+                CreateFirstNotesFolder()
                 MsgBox("Please select a path folder. Your notes will be saved in this folder later. If you don't choose any folder, it will be the default save folder. Don't worry, saving your notes in a specific folder won't make you earn time or something.", MsgBoxStyle.Information, "Before Starting to take FirstNotes.")
                 Dim folderDialog As New FolderBrowserDialog
                 Dim result As DialogResult = folderDialog.ShowDialog()
