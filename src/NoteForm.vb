@@ -149,13 +149,14 @@ Public Class NoteForm
                     ScriptBox.Text = texteExtrait
                 End If
 
-                ' The image path is the text between the first backtick and the first %richtext%.
+                ' The image path is the text between the first backtick and the first %richtext%,
+                ' trimmed of the line break that SaveNote writes after it.
                 Dim indexPrefixe4 As Integer = contenuIntegral.IndexOf("`") + ("`").Length()
                 Dim indexSuffixe4 As Integer = contenuIntegral.IndexOf("%richtext%")
 
 
-                If indexPrefixe >= 0 AndAlso indexSuffixe >= 0 Then
-                    Dim texteExtrait As String = contenuIntegral.Substring(indexPrefixe4, indexSuffixe4 - indexPrefixe4)
+                If indexPrefixe4 >= 0 AndAlso indexSuffixe4 >= 0 Then
+                    Dim texteExtrait As String = contenuIntegral.Substring(indexPrefixe4, indexSuffixe4 - indexPrefixe4).Trim()
 
                     PictureBox1.ImageLocation = texteExtrait
                 End If

@@ -9,4 +9,4 @@ apt-get install -y -qq mono-devel xvfb xauth >/dev/null
 dotnet build tests/FirstNote.Tests/FirstNote.Tests.vbproj -c Release
 runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 export HOME=$(mktemp -d) MONO_IOMAP=all
-xvfb-run -a mono "$runner" tests/FirstNote.Tests/bin/Release/net48/FirstNote.Tests.dll -parallel none
+timeout 600 xvfb-run -a mono "$runner" tests/FirstNote.Tests/bin/Release/net48/FirstNote.Tests.dll -parallel none

@@ -24,7 +24,8 @@ Public Class Dialogs
             Select Case open.GetType().Name
                 Case "MessageBoxForm"
                     Texts.Add(CStr(Field(open, "msgbox_text")))
-                    open.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = reply).PerformClick()
+                    Dim button As Button = open.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = reply)
+                    If button Is Nothing Then open.Close() Else button.PerformClick()
                 Case "DialogForm"
                     Dim dialog As Object = Field(open, "owner")
                     If TypeOf dialog Is FolderBrowserDialog Then

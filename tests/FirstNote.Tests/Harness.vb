@@ -40,9 +40,24 @@ Friend Module Harness
     End Sub
 
     ''' <summary>Raises a control's event as a user does, through its protected On... method.</summary>
-    Public Sub Raise(target As Control, onEvent As String)
-        target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(target, {EventArgs.Empty})
+    Public Sub Raise(target As Control, onEvent As String, Optional args As EventArgs = Nothing)
+        args = If(args, EventArgs.Empty)
+        target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
+
+    ''' <summary>Shows a NoteForm with the caption that the program gives it: "Note", or a file's path.</summary>
+    Public Function OpenNote(caption As String) As NoteForm
+        Dim note As New NoteForm()
+        note.Text = caption
+        note.Show()
+        Return note
+    End Function
+
+    ''' <summary>A note file with the given content, in a new folder.</summary>
+    Public Function NoteFile(content As String) As String
+        NoteFile = Path.Combine(NewFolder(), "note.1stnote")
+        File.WriteAllText(NoteFile, content)
+    End Function
 
     Public Function FreePort() As Integer
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
