@@ -17,12 +17,13 @@ Public Class MainForm
             Dim sr As New StreamReader(response.GetResponseStream())
             ' The whole response body is the version text, trimmed of its line break.
             Dim line As String = sr.ReadToEnd().Trim()
+            response.Close()
             Dim currentVrs As String = Application.ProductVersion
             VersionValue.Text = "Current Version: " + currentVrs.ToString()
             NewestVer.Text = "Update Available: " + line.ToString()
 
-            ' Both values are strings, so this is a text comparison, not a numeric one.
-            If line > currentVrs Then
+            ' Compared as versions, part by part, so 1.0.0.10 is newer than 1.0.0.9.
+            If New Version(line) > New Version(currentVrs) Then
                 TopMost = False
                 Dim result As MsgBoxResult = MsgBox("There are some updates available, would you like to install them now?", MsgBoxStyle.YesNo, "FirstNote Updater")
                 If result = MsgBoxResult.Yes Then
@@ -30,8 +31,8 @@ Public Class MainForm
                     Dim startInfo As New ProcessStartInfo()
                     startInfo.FileName = updaterPath
                     Process.Start(startInfo)
-                    ' Exit Sub leaves only UpdateCheck. MainForm_Load still goes on to the
-                    ' first-run check after this returns.
+                    ' Exit Sub leaves only UpdateCheck. MainForm_Load stops after it once the
+                    ' form is closed.
                     Me.Close()
                     Exit Sub
                 Else
@@ -66,7 +67,9 @@ Public Class MainForm
         ' Next(n) gives 0 to n - 1, so the index always fits the collection.
         Dim randomIndex As Integer = random.Next(installedFonts.Families.Length)
         Dim randomFontFamily As FontFamily = installedFonts.Families(randomIndex)
+        Dim oldFont As Drawing.Font = TitleLabel.Font
         TitleLabel.Font = New Drawing.Font(randomFontFamily, TitleLabel.Font.Size, TitleLabel.Font.Style)
+        oldFont.Dispose()
         Dim labelWidth As Integer = TextRenderer.MeasureText(TitleLabel.Text, TitleLabel.Font).Width
         Dim parentWidth As Integer = Me.ClientSize.Width
         ' Integer division centers the title. For example, (761 - 223) \ 2 = 269, the designer's
@@ -81,12 +84,10 @@ Public Class MainForm
     Private Sub DisplayNoteFiles()
         Dim folderPath As String = My.Settings.OutputPath
 
+        ' Cleared first, so a missing folder leaves the list empty.
+        NotesListBox.Items.Clear()
         If Directory.Exists(folderPath) Then
             Dim files As String() = Directory.GetFiles(folderPath, "*.1stnote")
-
-            ' The list is only cleared when the folder exists. Otherwise it keeps its earlier
-            ' items.
-            NotesListBox.Items.Clear()
 
             For Each file As String In files
                 Dim fileName As String = Path.GetFileNameWithoutExtension(file)
@@ -96,6 +97,7 @@ Public Class MainForm
     End Sub
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         UpdateCheck()
+        If IsDisposed Then Exit Sub
         Try
             If HasAlreadyLaunchedApp = True Then
                 Exit Sub

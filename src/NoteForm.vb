@@ -4,9 +4,10 @@ Imports System.IO
 ''' <summary>
 ''' Editor for one note: a title, free text, and either a code box or an image panel. The window
 ''' caption doubles as state: "Note" means an unsaved note, and any other caption is the path of the
-''' file it was loaded from.
+''' file it was loaded from or saved to.
 ''' </summary>
 Public Class NoteForm
+    Dim startPhrase As String
     ''' <summary>
     ''' Writes the note file. Line order: a mode marker, then a backtick line with the image path in
     ''' picture mode, then the rich text wrapped in %richtext% and %richend%, then, in script mode
@@ -47,6 +48,7 @@ Public Class NoteForm
                                 writer.WriteLine(ScriptBox.Text)
                             End If
                         End Using
+                        Text = saveFileDialog.FileName
 
                         MessageBox.Show("Successfully saved file.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Catch ex As Exception
@@ -107,7 +109,8 @@ Public Class NoteForm
             Dim randomGenerator As Random = New Random()
             ' Next(Count) returns 0 to Count - 1, so any entry of the list can be picked.
             Dim randomIndex As Integer = randomGenerator.Next(phrases.Count)
-            ScriptBox.Text = phrases(randomIndex)
+            startPhrase = phrases(randomIndex)
+            ScriptBox.Text = startPhrase
             If Text = "Note" Then
             Else
                 ' Le texte de votre note est un chemin de fichier
@@ -150,12 +153,13 @@ Public Class NoteForm
                 End If
 
                 ' The image path is the text between the first backtick and the first %richtext%,
-                ' trimmed of the line break that SaveNote writes after it.
+                ' trimmed of the line break that SaveNote writes after it. A note without that
+                ' backtick line, or with a backtick only in its rich text or script, has no path.
                 Dim indexPrefixe4 As Integer = contenuIntegral.IndexOf("`") + ("`").Length()
                 Dim indexSuffixe4 As Integer = contenuIntegral.IndexOf("%richtext%")
 
 
-                If indexPrefixe4 >= 0 AndAlso indexSuffixe4 >= 0 Then
+                If indexPrefixe4 > 0 AndAlso indexPrefixe4 <= indexSuffixe4 Then
                     Dim texteExtrait As String = contenuIntegral.Substring(indexPrefixe4, indexSuffixe4 - indexPrefixe4).Trim()
 
                     PictureBox1.ImageLocation = texteExtrait
@@ -184,9 +188,9 @@ Public Class NoteForm
     End Sub
 
     Private Sub QuitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles QuitToolStripMenuItem.Click
-        ' The note counts as untouched only when the rich text is empty and the script is exactly
-        ' "script here".
-        If RichTextBox1.Text = "" AndAlso ScriptBox.Text = "script here" Then
+        ' The note counts as untouched only when the rich text is empty, the script is still the
+        ' phrase that Load put there and no picture was chosen.
+        If RichTextBox1.Text = "" AndAlso ScriptBox.Text = startPhrase AndAlso String.IsNullOrEmpty(PictureBox1.ImageLocation) Then
             Me.Close()
         Else
             ' Yes closes without saving, No saves and keeps the window open, and Cancel does
@@ -202,11 +206,11 @@ Public Class NoteForm
     End Sub
 
     Private Sub CopyRichTextToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyRichTextToolStripMenuItem.Click
-        Clipboard.SetText(RichTextBox1.Text)
+        If RichTextBox1.Text <> "" Then Clipboard.SetText(RichTextBox1.Text)
     End Sub
 
     Private Sub CopyScriptToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyScriptToolStripMenuItem.Click
-        Clipboard.SetText(ScriptBox.Text)
+        If ScriptBox.Text <> "" Then Clipboard.SetText(ScriptBox.Text)
     End Sub
 
     ''' <summary>

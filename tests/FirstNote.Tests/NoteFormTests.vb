@@ -7,14 +7,17 @@ Public Class NoteFormTests
     Public Sub AScriptNoteIsSavedOverItsFileAndReadBack()
         Dim file As String = NoteFile(ScriptNote)
         Using dialogs As New Dialogs(), note As NoteForm = OpenNote(file)
-            note.RichTextBox1.Text = "first line" & vbLf & "second line"
+            Assert.True(String.IsNullOrEmpty(note.PictureBox1.ImageLocation))
+            note.RichTextBox1.Text = "first `line`" & vbLf & "second line"
             note.ScriptBox.Text = "print('hi')"
             note.SaveNoteToolStripMenuItem.PerformClick()
             Assert.Equal({"Successfully saved file."}, dialogs.Texts)
         End Using
-        Using reopened As NoteForm = OpenNote(file)
+        Using dialogs As New Dialogs(), reopened As NoteForm = OpenNote(file)
+            Assert.Empty(dialogs.Texts)
+            Assert.True(String.IsNullOrEmpty(reopened.PictureBox1.ImageLocation))
             Assert.Equal("note", reopened.TextBox1.Text)
-            Assert.Equal("first line" & vbLf & "second line", reopened.RichTextBox1.Text)
+            Assert.Equal("first `line`" & vbLf & "second line", reopened.RichTextBox1.Text)
             Assert.Equal("print('hi')", reopened.ScriptBox.Text)
             Assert.True(reopened.ScriptBox.Visible)
             Assert.False(reopened.PictureBox1.Visible)
@@ -109,10 +112,15 @@ Public Class NoteFormTests
     End Sub
 
     <Fact>
-    Public Sub CopyingAnEmptyBoxByKeyShowsTheError()
+    Public Sub CopyingAnEmptyBoxByKeyShowsTheErrorAndByMenuLeavesTheClipboard()
         Using dialogs As New Dialogs(), note As NoteForm = OpenNote("Note")
             Raise(note.ScriptBox, "OnKeyDown", New KeyEventArgs(Keys.F2))
             Assert.NotEqual("Text copied.", dialogs.Texts.Single())
+            Clipboard.SetText("kept")
+            note.CopyRichTextToolStripMenuItem.PerformClick()
+            note.ScriptBox.Text = ""
+            note.CopyScriptToolStripMenuItem.PerformClick()
+            Assert.Equal("kept", Clipboard.GetText())
         End Using
     End Sub
 

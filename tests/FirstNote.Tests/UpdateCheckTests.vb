@@ -11,13 +11,16 @@ Public Class UpdateCheckTests
     End Sub
 
     <Fact>
-    Public Sub TheSameVersionWithALineBreakAsksNothingAndShowsBothVersions()
+    Public Sub TheSameVersionWithALineBreakOrPaddedPartsAsksNothingAndShowsBothVersions()
         Dim version As String = ProgramVersion
-        Using server As New VersionServer(version & vbLf), dialogs As New Dialogs(), window As MainForm = ShowMainForm(server.Url, NewFolder())
-            Assert.Empty(dialogs.Texts)
-            Assert.Equal("Current Version: " & version, window.VersionValue.Text)
-            Assert.Equal("Update Available: " & version, window.NewestVer.Text)
-        End Using
+        ' The second text is the same version with each part after the first written with a leading 0.
+        For Each served As String In {version & vbLf, version.Replace(".", ".0")}
+            Using server As New VersionServer(served), dialogs As New Dialogs(), window As MainForm = ShowMainForm(server.Url, NewFolder())
+                Assert.Empty(dialogs.Texts)
+                Assert.Equal("Current Version: " & version, window.VersionValue.Text)
+                Assert.Equal("Update Available: " & served.Trim(), window.NewestVer.Text)
+            End Using
+        Next
     End Sub
 
     <Fact>
