@@ -35,8 +35,8 @@ Partial Class NoteForm
         Me.CopyScriptToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToggleTopMostWindowInFirstPlanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ScriptSyntaxToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CSharpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VBToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CSSToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HTMLToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.XMLToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SQLToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -164,25 +164,25 @@ Partial Class NoteForm
         '
         'ScriptSyntaxToolStripMenuItem
         '
-        Me.ScriptSyntaxToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VBToolStripMenuItem, Me.CSSToolStripMenuItem, Me.HTMLToolStripMenuItem, Me.XMLToolStripMenuItem, Me.SQLToolStripMenuItem, Me.PHPToolStripMenuItem, Me.JSToolStripMenuItem, Me.LuaToolStripMenuItem})
+        Me.ScriptSyntaxToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CSharpToolStripMenuItem, Me.VBToolStripMenuItem, Me.HTMLToolStripMenuItem, Me.XMLToolStripMenuItem, Me.SQLToolStripMenuItem, Me.PHPToolStripMenuItem, Me.JSToolStripMenuItem, Me.LuaToolStripMenuItem})
         Me.ScriptSyntaxToolStripMenuItem.Image = CType(resources.GetObject("ScriptSyntaxToolStripMenuItem.Image"), System.Drawing.Image)
         Me.ScriptSyntaxToolStripMenuItem.Name = "ScriptSyntaxToolStripMenuItem"
         Me.ScriptSyntaxToolStripMenuItem.Size = New System.Drawing.Size(335, 22)
         Me.ScriptSyntaxToolStripMenuItem.Text = "Script Syntax"
+        '
+        'CSharpToolStripMenuItem
+        '
+        Me.CSharpToolStripMenuItem.Image = CType(resources.GetObject("CSharpToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.CSharpToolStripMenuItem.Name = "CSharpToolStripMenuItem"
+        Me.CSharpToolStripMenuItem.Size = New System.Drawing.Size(118, 22)
+        Me.CSharpToolStripMenuItem.Text = "CSharp"
         '
         'VBToolStripMenuItem
         '
         Me.VBToolStripMenuItem.Image = CType(resources.GetObject("VBToolStripMenuItem.Image"), System.Drawing.Image)
         Me.VBToolStripMenuItem.Name = "VBToolStripMenuItem"
         Me.VBToolStripMenuItem.Size = New System.Drawing.Size(118, 22)
-        Me.VBToolStripMenuItem.Text = "CSharp"
-        '
-        'CSSToolStripMenuItem
-        '
-        Me.CSSToolStripMenuItem.Image = CType(resources.GetObject("CSSToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.CSSToolStripMenuItem.Name = "CSSToolStripMenuItem"
-        Me.CSSToolStripMenuItem.Size = New System.Drawing.Size(118, 22)
-        Me.CSSToolStripMenuItem.Text = "VB"
+        Me.VBToolStripMenuItem.Text = "VB"
         '
         'HTMLToolStripMenuItem
         '
@@ -352,8 +352,8 @@ Partial Class NoteForm
     Friend WithEvents CopyScriptToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToggleTopMostWindowInFirstPlanToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ScriptSyntaxToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CSharpToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents VBToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents CSSToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents HTMLToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents XMLToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents SQLToolStripMenuItem As ToolStripMenuItem

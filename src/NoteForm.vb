@@ -277,17 +277,11 @@ Public Class NoteForm
         SaveNote()
     End Sub
 
-    ''' <summary>
-    ''' This item is labelled "CSharp", and it sets CSharp, whatever its name says.
-    ''' </summary>
-    Private Sub VBToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VBToolStripMenuItem.Click
+    Private Sub CSharpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CSharpToolStripMenuItem.Click
         ScriptBox.Language = FastColoredTextBoxNS.Language.CSharp
     End Sub
 
-    ''' <summary>
-    ''' This item is labelled "VB", and it sets VB.
-    ''' </summary>
-    Private Sub CSSToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CSSToolStripMenuItem.Click
+    Private Sub VBToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VBToolStripMenuItem.Click
         ScriptBox.Language = FastColoredTextBoxNS.Language.VB
     End Sub
 

@@ -141,7 +141,7 @@ Public Class NoteFormTests
             note.LuaToolStripMenuItem.PerformClick()
             Assert.NotEqual(TextColour(note, 0), TextColour(note, 6))
             Assert.Equal(note.ScriptBox.ForeColor.ToArgb(), TextColour(note, 6).ToArgb())
-            note.CSSToolStripMenuItem.PerformClick()
+            note.VBToolStripMenuItem.PerformClick()
             Assert.Equal(note.ScriptBox.ForeColor.ToArgb(), TextColour(note, 0).ToArgb())
             Assert.NotEqual(note.ScriptBox.ForeColor.ToArgb(), TextColour(note, 6).ToArgb())
         End Using
