@@ -140,27 +140,27 @@ Public Class NoteForm
                     RichTextBox1.Text = texteExtrait
                 End If
 
-                Dim scriptRichTextFastColored As Integer = contenuIntegral.IndexOf("::scriptRichTextFastColored::")
+                Dim indexScript As Integer = contenuIntegral.IndexOf("::scriptRichTextFastColored::")
 
 
-                If scriptRichTextFastColored = -1 Then
+                If indexScript = -1 Then
                 Else
                     ' The script runs from just after its marker to the end of the file. Trim
                     ' drops the line break written after the marker and any whitespace at either
                     ' end of the script.
-                    Dim texteExtrait As String = contenuIntegral.Substring(scriptRichTextFastColored + ("::scriptRichTextFastColored::").Length()).Trim()
+                    Dim texteExtrait As String = contenuIntegral.Substring(indexScript + ("::scriptRichTextFastColored::").Length()).Trim()
                     ScriptBox.Text = texteExtrait
                 End If
 
                 ' The image path is the text between the first backtick and the first %richtext%,
                 ' trimmed of the line break that SaveNote writes after it. A note without that
                 ' backtick line, or with a backtick only in its rich text or script, has no path.
-                Dim indexPrefixe4 As Integer = contenuIntegral.IndexOf("`") + ("`").Length()
-                Dim indexSuffixe4 As Integer = contenuIntegral.IndexOf("%richtext%")
+                Dim indexPrefixeImage As Integer = contenuIntegral.IndexOf("`") + ("`").Length()
+                Dim indexSuffixeImage As Integer = contenuIntegral.IndexOf("%richtext%")
 
 
-                If indexPrefixe4 > 0 AndAlso indexPrefixe4 <= indexSuffixe4 Then
-                    Dim texteExtrait As String = contenuIntegral.Substring(indexPrefixe4, indexSuffixe4 - indexPrefixe4).Trim()
+                If indexPrefixeImage > 0 AndAlso indexPrefixeImage <= indexSuffixeImage Then
+                    Dim texteExtrait As String = contenuIntegral.Substring(indexPrefixeImage, indexSuffixeImage - indexPrefixeImage).Trim()
 
                     PictureBox1.ImageLocation = texteExtrait
                 End If
