@@ -1,12 +1,11 @@
 Imports System.IO
 Imports System.Net
 Public Class MainForm
-    Dim OutputPath As String = My.Settings.OutputPath.ToString()
+    Dim OutputPath As String = My.Settings.OutputPath
     ''' <summary>
-    ''' Read once when the form is built. Setting it later does not change this field, and it is
-    ''' compared with True through a string-to-Boolean conversion.
+    ''' Read once when the form is built. Setting it later does not change this field.
     ''' </summary>
-    Dim HasAlreadyLaunchedApp = My.Settings.HasAlreadyLaunchedApp.ToString()
+    Dim HasAlreadyLaunchedApp = My.Settings.HasAlreadyLaunchedApp
     Dim random As New Random()
     Dim installedFonts As New System.Drawing.Text.InstalledFontCollection
     Public Sub UpdateCheck()
@@ -19,8 +18,8 @@ Public Class MainForm
             Dim line As String = sr.ReadToEnd().Trim()
             response.Close()
             Dim currentVrs As String = Application.ProductVersion
-            VersionValue.Text = "Current Version: " + currentVrs.ToString()
-            NewestVer.Text = "Update Available: " + line.ToString()
+            VersionValue.Text = "Current Version: " + currentVrs
+            NewestVer.Text = "Update Available: " + line
 
             ' Compared as versions, part by part, so 1.0.0.10 is newer than 1.0.0.9.
             If New Version(line) > New Version(currentVrs) Then

@@ -341,7 +341,7 @@ Public Class NoteForm
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim result As DialogResult = New DialogResult
+        Dim result As DialogResult
 
         Dim fileBrowser1 As OpenFileDialog = New OpenFileDialog()
         result = fileBrowser1.ShowDialog()
